@@ -189,6 +189,7 @@ Module Dati
             Return dato
         Catch ex As Exception
             MsgBox("File non valido")
+            Return D_Cur
         End Try
     End Function
 

@@ -16,7 +16,7 @@ Partial Public Class FormMain
     ''' Startup sequence: lock the first four tabs until a device is activated, load the model lists
     ''' and the saved defaults, set up the controls, then open the USB link.
     ''' </summary>
-    Private Sub FormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'device activation
         Me.TabControlMain.TabPages(0).Enabled = False
@@ -93,6 +93,7 @@ Partial Public Class FormMain
         Init_Data_Handler()
 
         Init_USB_Data = 0
+        USB.InterfaceClassGuid = New Guid("4D1E55B2-F16F-11CF-88CB-001111000030")
         USB.Init_USB(Me, ReadWriteThread)
         Stato_USB = 0
 

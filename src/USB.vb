@@ -375,7 +375,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                     'At this point, pDetailDataBuffer was filled in with data.  Now parse the data out of the buffer.
                                     'We should have a valid device path at this point, if SetupDi...() returned TRUE
                                     'Move the pointer to point to just after the cbSize field in the SP_DEVICE_INTERFACE_DETAIL_DATA
-                                    Dim pToDevicePath As IntPtr = CType(pDetailDataBuffer.ToInt32() + 4, IntPtr)
+                                    Dim pToDevicePath As IntPtr = CType(pDetailDataBuffer.ToInt64() + 4, IntPtr)
 
                                     'Now use Marshall.PtrToStringUni() to copy the remainder of the data into a managed string.
                                     USB_cb.DevicePath = Marshal.PtrToStringUni(pToDevicePath)
