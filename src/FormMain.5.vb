@@ -52,7 +52,7 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ButtonOpenDirectory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOpenDirectory.Click
-        Process.Start("explorer.exe", Base_Dir)
+        Process.Start("explorer.exe", """" & Base_Dir & """")
     End Sub
 
     ''' <summary>

@@ -78,7 +78,7 @@ Module Intel_HEX386
                             For i = 10 To addr * 2 + 10 Step 2
                                 ' For example, with block_size 512, address 1234 hex lands in the
                                 ' block at 1200 hex, offset 34 hex.
-                                active_buffer = (base_address + base_line + k) \ block_size * block_size
+                                active_buffer = ((base_address + base_line + k) \ block_size) * block_size
                                 current_buffer = Find_Current_Buffer(active_buffer, block_size)
                                 active_buffer = (base_address + base_line + k) Mod block_size
                                 buf_prog(current_buffer).b_prog(active_buffer) = Convert.ToInt32(Trim(Mid(temp_string, i, 2)), 16)
@@ -123,7 +123,7 @@ Module Intel_HEX386
             ' Assumes a four-character extension, so prog.hex becomes prog.txt.
             file_name = Mid(nome_file, 1, Len(nome_file) - 4) & ".txt"
             file_debug_out = System.IO.File.CreateText(file_name)
-            For i = 0 To buf_prog.GetUpperBound(0)
+            For i = 0 To n_buf - 1
                 For j = 0 To buf_prog(i).b_prog.GetUpperBound(0)
                     If ((buf_prog(i).base_address + j) Mod block_size) = 0 Then
                         file_debug_out.Write(vbNewLine)
