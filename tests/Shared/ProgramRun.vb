@@ -127,17 +127,19 @@ Public Class ProgramRun
         Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic)
         Dim window As Form = GetType(CommonDialog).GetField("form", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog)
         WaitUntil(Function() window.Visible, "the file dialog")
-        Return OnUi(Function()
-                        Dim nameBox As ComboBox = field("fileNameComboBox").GetValue(dialog)
-                        Dim suggested As String = nameBox.Text
-                        If fileName Is Nothing Then
-                            CType(field("cancelButton").GetValue(dialog), Button).PerformClick()
-                        Else
-                            nameBox.Text = fileName
-                            CType(field("openSaveButton").GetValue(dialog), Button).PerformClick()
-                        End If
-                        Return suggested
-                    End Function)
+        Dim suggested As String = OnUi(Function()
+                                           Dim nameBox As ComboBox = field("fileNameComboBox").GetValue(dialog)
+                                           Dim shown As String = nameBox.Text
+                                           If fileName Is Nothing Then
+                                               CType(field("cancelButton").GetValue(dialog), Button).PerformClick()
+                                           Else
+                                               nameBox.Text = fileName
+                                               CType(field("openSaveButton").GetValue(dialog), Button).PerformClick()
+                                           End If
+                                           Return shown
+                                       End Function)
+        WaitUntil(Function() Not window.Visible, "the file dialog to close")
+        Return suggested
     End Function
 
     ''' <summary>Types one character into a field: its KeyPress handlers decide whether it goes in.</summary>
