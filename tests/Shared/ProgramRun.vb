@@ -93,11 +93,11 @@ Public Class ProgramRun
              End Sub)
     End Sub
 
-    ''' <summary>Waits for an open window of type T (a modal one included) and returns it.</summary>
+    ''' <summary>Waits for a modal window of type T to be running and returns it.</summary>
     Public Function WaitForWindow(Of T As Form)() As T
         Dim found As T = Nothing
         WaitUntil(Function()
-                      found = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+                      found = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible AndAlso f.Modal)
                       Return found IsNot Nothing
                   End Function, GetType(T).Name)
         Return found
@@ -107,7 +107,7 @@ Public Class ProgramRun
     Public Function CloseMessage() As String
         Dim box As Form = Nothing
         WaitUntil(Function()
-                      box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType.Name = "MessageBoxForm")
+                      box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.GetType.Name = "MessageBoxForm")
                       Return box IsNot Nothing
                   End Function, "a message box")
         Dim text As String = OnUi(Function()
@@ -126,7 +126,7 @@ Public Class ProgramRun
     Public Function AnswerDialog(ByVal dialog As FileDialog, ByVal fileName As String) As String
         Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic)
         Dim window As Form = GetType(CommonDialog).GetField("form", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog)
-        WaitUntil(Function() window.Visible, "the file dialog")
+        WaitUntil(Function() window.Visible AndAlso window.Modal, "the file dialog")
         Dim suggested As String = OnUi(Function()
                                            Dim nameBox As ComboBox = field("fileNameComboBox").GetValue(dialog)
                                            Dim shown As String = nameBox.Text
