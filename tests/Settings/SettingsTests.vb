@@ -42,7 +42,8 @@ Public Class SettingsTests
             run.Post(Sub() tabs.SelectedIndex = 0)
             Dim login = run.WaitForWindow(Of LoginForm)()
             run.OnUi(Sub() login.Cancel.PerformClick())
-            run.WaitUntil(Function() Not login.Visible, "the login to close")
+            ' While the login is open Mono already reports the tab asked for, until Selecting ends.
+            run.WaitUntil(Function() login.IsDisposed AndAlso tabs.SelectedIndex = 4, "the tab to stay on Read Values")
 
             run.Post(Sub() tabs.SelectedIndex = 2)
             login = run.WaitForWindow(Of LoginForm)()
@@ -50,9 +51,8 @@ Public Class SettingsTests
                          login.PasswordTextBox.Text = "not the password"
                          login.OK.PerformClick()
                      End Sub)
-            run.WaitUntil(Function() Not login.Visible, "the login to close")
+            run.WaitUntil(Function() login.IsDisposed AndAlso tabs.SelectedIndex = 4, "the tab to stay on Read Values")
             run.OnUi(Sub()
-                         Assert.Equal(4, tabs.SelectedIndex)
                          Assert.False(tabs.TabPages(0).Enabled Or tabs.TabPages(1).Enabled Or tabs.TabPages(2).Enabled Or tabs.TabPages(3).Enabled)
                      End Sub)
         End Using
