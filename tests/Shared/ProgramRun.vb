@@ -24,9 +24,13 @@ Public Class ProgramRun
         mono_runtime_set_main_args(1, {Path.Combine(Folder, "GestioneschedaRenvilio.exe")})
         ' Each start leaves the board link's worker running on a pool thread.
         ThreadPool.SetMinThreads(32, 32)
+        ' Mono's file dialog opens in the desktop folder when the program names none, and refuses
+        ' any file while that folder is missing, as it is on a bare machine.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
     End Sub
 
     Public Form As FormMain
+    Private failure As Exception
     Public ReadOnly StartMessages As New List(Of String)
     Private ReadOnly Shown As New ManualResetEventSlim
 
@@ -36,7 +40,6 @@ Public Class ProgramRun
     ''' </summary>
     Public Sub New(Optional ByVal keepSettings As Boolean = False, Optional ByVal messagesAtStart As Integer = 0)
         If Not keepSettings Then File.Delete(Path.Combine(DefaultDir, "def_data.dat"))
-        Dim failure As Exception = Nothing
         Dim ui As New Thread(Sub()
                                  Try
                                      Form = New FormMain
@@ -61,11 +64,17 @@ Public Class ProgramRun
     End Sub
 
     Public Function OnUi(Of T)(ByVal f As Func(Of T)) As T
-        Return Form.Invoke(f)
+        Dim pending = Form.BeginInvoke(f)
+        ' The window's thread ends when an event handler throws: say so instead of waiting forever.
+        Assert.True(pending.AsyncWaitHandle.WaitOne(60000), "the program stopped answering: " & failure?.ToString)
+        Return Form.EndInvoke(pending)
     End Function
 
     Public Sub OnUi(ByVal a As Action)
-        Form.Invoke(a)
+        OnUi(Function()
+                 a()
+                 Return True
+             End Function)
     End Sub
 
     ''' <summary>For a click that opens a modal window: the call returns at once.</summary>
