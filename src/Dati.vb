@@ -178,11 +178,24 @@ Module Dati
     Public D_Cur As Dati_salvati
     Public Test_Mode As Boolean
 
+    ''' <summary>
+    ''' A settings file holds one Dati_salvati: any other type that a file names is refused before
+    ''' it is created.
+    ''' </summary>
+    Private Class Dati_salvati_Binder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            If typeName = GetType(Dati_salvati).FullName Then Return GetType(Dati_salvati)
+            Throw New System.Runtime.Serialization.SerializationException(typeName)
+        End Function
+    End Class
+
     Public Function Read_Data_File(ByVal s_file As String) As Dati_salvati
         'Serializer in un array di byte
         ' apriamo il file binario
         Try
             Dim bf As New BinaryFormatter
+            bf.Binder = New Dati_salvati_Binder
             Dim b As Byte() = My.Computer.FileSystem.ReadAllBytes(s_file)
 
             Dim dato As Dati_salvati = DirectCast(bf.Deserialize(New MemoryStream(b)), Dati_salvati)
@@ -202,7 +215,7 @@ Module Dati
 
         bf.Serialize(fileStream, Temp)
 
-        My.Computer.FileSystem.WriteAllBytes(s_file, fileStream.GetBuffer(), False)
+        My.Computer.FileSystem.WriteAllBytes(s_file, fileStream.ToArray(), False)
 
     End Sub
 

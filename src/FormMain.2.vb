@@ -77,9 +77,8 @@ Partial Public Class FormMain
             End If
         End If
 
-        ' Runs after Update_Opzioni, so the dead-man list always starts on item 0 here, whatever
-        ' EV_Boom holds.
-        Me.ComboBoxDeadMan.SelectedIndex = 0
+        ' Starts the dead-man list on item 0 only where Update_Opzioni has not chosen from EV_Boom.
+        If Me.ComboBoxDeadMan.SelectedIndex < 0 Then Me.ComboBoxDeadMan.SelectedIndex = 0
 
         ' Only table versions 0.0 and 0.1 are handled here. Any other version keeps the state left
         ' by Update_Opzioni.
@@ -145,9 +144,9 @@ Partial Public Class FormMain
         Dim f_name As String
 
         f_name = Path.GetFileName(sfile)
-        ' Keeps the text before the first dot: "lift.v2.joy" gives "lift". A name with no dot
+        ' Keeps the text before the last dot: "lift.v2.joy" gives "lift.v2". A name with no dot
         ' would make Mid fail on a length of -1, but the *.joy and *.hyd filters always give one.
-        f_name = Mid(f_name, 1, InStr(f_name, ".") - 1)
+        f_name = Mid(f_name, 1, InStrRev(f_name, ".") - 1)
 
         Get_File_Name = f_name
 

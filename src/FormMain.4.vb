@@ -463,8 +463,12 @@ Partial Public Class FormMain
                 Init_USB_Data = 0
             End If
 
-        Catch
-
+        Catch ex As Exception
+            ' The timer is held while the message is shown, so that an error met on every tick
+            ' shows one message at a time.
+            TimerUpdate.Stop()
+            MsgBox(ex.Message)
+            TimerUpdate.Start()
         End Try
 
 

@@ -149,10 +149,8 @@ Partial Public Class FormMain
         TextBoxFile.Text = OpenFileDialog.FileName
         If Dir(OpenFileDialog.FileName) <> "" Then
             ' Blocks are 512 bytes, and the text dump is always written beside the HEX file. A
-            ' failed load does not disable a button enabled by an earlier load.
-            If CaricaFileProg(OpenFileDialog.FileName, 512, True) = True Then
-                ButtonCaricaFirmware.Enabled = True
-            End If
+            ' failed load, or a file with no data, leaves no whole image to upload.
+            ButtonCaricaFirmware.Enabled = CaricaFileProg(OpenFileDialog.FileName, 512, True) And n_buf > 0
         End If
     End Sub
 

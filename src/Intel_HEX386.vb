@@ -36,10 +36,10 @@ Module Intel_HEX386
 
     ''' <summary>
     ''' Reads an Intel HEX file into buf_prog, then sorts the blocks by address. Returns False if
-    ''' the file is missing or a line does not start with a colon.
+    ''' the file is missing, a line does not start with a colon or a record is not hex digits.
     ''' </summary>
     Function CaricaFileProg(ByRef nome_file As String, ByVal block_size As Integer, ByVal debug_out As Boolean) As Boolean
-        Dim base_address As Integer
+        Dim base_address As Long
         Dim active_buffer As Long
         Dim current_buffer As Long
         Dim result As Boolean
@@ -62,47 +62,51 @@ Module Intel_HEX386
             base_address = 0
             base_line = 0
             n_buf = 0
-            Do While Not EOF(1) And result = True
-                temp_string = LineInput(1)
-                ' An empty line also fails this test and stops the parse.
-                If Mid(temp_string, 1, 1) = ":" Then
-                    record_type = Mid(temp_string, 8, 2)
-                    Select Case record_type
-                        Case "00"
-                            ' addr is the byte count minus one. For example, a count of 10 hex
-                            ' gives addr 15, and i runs from 10 to 40, reading 16 pairs; the
-                            ' checksum pair after them is not read. A count of 0 reads nothing.
-                            addr = Convert.ToInt32(Mid(temp_string, 2, 2), 16) - 1
-                            base_line = Convert.ToInt32(Mid(temp_string, 4, 4), 16)
-                            k = 0
-                            For i = 10 To addr * 2 + 10 Step 2
-                                ' For example, with block_size 512, address 1234 hex lands in the
-                                ' block at 1200 hex, offset 34 hex.
-                                active_buffer = ((base_address + base_line + k) \ block_size) * block_size
-                                current_buffer = Find_Current_Buffer(active_buffer, block_size)
-                                active_buffer = (base_address + base_line + k) Mod block_size
-                                buf_prog(current_buffer).b_prog(active_buffer) = Convert.ToInt32(Trim(Mid(temp_string, i, 2)), 16)
-                                k = k + 1
-                            Next
-                        ' End-of-file and start-segment records are ignored, and reading continues
-                        ' to the real end of the file.
-                        Case "01"
-                        Case "02"
-                            base_string = Mid$(temp_string, 10, 4)
-                            base_address = Convert.ToInt32(Trim(base_string), 16) * 16
-                        Case "03"
-                        Case "04"
-                            base_string = Mid$(temp_string, 10, 4)
-                            base_address = Convert.ToInt32(Trim(base_string), 16) * 65536
-                        Case "05"
-                            base_string = Mid$(temp_string, 10, 8)
-                            base_address = Convert.ToInt32(Trim(base_string), 16)
-                    End Select
-                Else
-                    MsgBox("Errore formato file f", MsgBoxStyle.OkOnly, "Errore")
-                    result = False
-                End If
-            Loop
+            Try
+                Do While Not EOF(1) And result = True
+                    temp_string = LineInput(1)
+                    ' An empty line also fails this test and stops the parse.
+                    If Mid(temp_string, 1, 1) = ":" Then
+                        record_type = Mid(temp_string, 8, 2)
+                        Select Case record_type
+                            Case "00"
+                                ' addr is the byte count minus one. For example, a count of 10 hex
+                                ' gives addr 15, and i runs from 10 to 40, reading 16 pairs; the
+                                ' checksum pair after them is not read. A count of 0 reads nothing.
+                                addr = Convert.ToInt32(Mid(temp_string, 2, 2), 16) - 1
+                                base_line = Convert.ToInt32(Mid(temp_string, 4, 4), 16)
+                                k = 0
+                                For i = 10 To addr * 2 + 10 Step 2
+                                    ' For example, with block_size 512, address 1234 hex lands in the
+                                    ' block at 1200 hex, offset 34 hex.
+                                    active_buffer = ((base_address + base_line + k) \ block_size) * block_size
+                                    current_buffer = Find_Current_Buffer(active_buffer, block_size)
+                                    active_buffer = (base_address + base_line + k) Mod block_size
+                                    buf_prog(current_buffer).b_prog(active_buffer) = Convert.ToInt32(Trim(Mid(temp_string, i, 2)), 16)
+                                    k = k + 1
+                                Next
+                            ' End-of-file and start address records are ignored, and reading continues
+                            ' to the real end of the file.
+                            Case "01"
+                            Case "02"
+                                base_string = Mid$(temp_string, 10, 4)
+                                base_address = Convert.ToInt32(Trim(base_string), 16) * 16
+                            Case "03"
+                            Case "04"
+                                base_string = Mid$(temp_string, 10, 4)
+                                base_address = Convert.ToInt32(Trim(base_string), 16) * 65536L
+                            Case "05"
+                        End Select
+                    Else
+                        MsgBox("Errore formato file f", MsgBoxStyle.OkOnly, "Errore")
+                        result = False
+                    End If
+                Loop
+            Catch ex As Exception
+                ' A record with characters that are not hex digits is a format error too.
+                MsgBox("Errore formato file f", MsgBoxStyle.OkOnly, "Errore")
+                result = False
+            End Try
             FileClose(1)
         Else
             MsgBox("File non esistente " & nome_file, MsgBoxStyle.OkOnly, "Errore")

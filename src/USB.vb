@@ -88,14 +88,14 @@ Public Function RegisterDeviceNotification(ByVal hRecipient As IntPtr, ByVal Not
 
     'For hid.dll
     <DllImport("hid.dll", EntryPoint:="HidD_GetSerialNumberString", SetLastError:=True)> _
-Public Function HidD_GetSerialNumberString(<[In]()> ByVal HidDeviceObject As SafeFileHandle, ByVal Buffer As IntPtr, ByVal BufferLength As Long) As Boolean
+Public Function HidD_GetSerialNumberString(<[In]()> ByVal HidDeviceObject As SafeFileHandle, ByVal Buffer As IntPtr, ByVal BufferLength As UInt32) As Boolean
     End Function
 
     <DllImport("hid.dll", EntryPoint:="HidD_GetManufacturerString", SetLastError:=True)> _
-Public Function HidD_GetManufacturerString(<[In]()> ByVal HidDeviceObject As SafeFileHandle, ByVal Buffer As IntPtr, ByVal BufferLength As Long) As Boolean
+Public Function HidD_GetManufacturerString(<[In]()> ByVal HidDeviceObject As SafeFileHandle, ByVal Buffer As IntPtr, ByVal BufferLength As UInt32) As Boolean
     End Function
     <DllImport("hid.dll", EntryPoint:="HidD_GetProductString", SetLastError:=True)> _
-Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFileHandle, ByVal Buffer As IntPtr, ByVal BufferLength As Long) As Boolean
+Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFileHandle, ByVal Buffer As IntPtr, ByVal BufferLength As UInt32) As Boolean
     End Function
 
     ''' <summary>
@@ -692,8 +692,14 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                 Next ByteCounter
                         End Select
                         ' WriteFile blocks in the same way. 65 is the report length, including the
-                        ' report ID byte.
-                        If (WriteFile(USB_cb.WriteHandleToUSBDevice, OutDataBuffer, 65, BytesWritten, IntPtr.Zero)) Then 'Blocking function, unless an "overlapped" structure is used
+                        ' report ID byte. A board unplugged since the attached check above has its
+                        ' handle closed already: that write fails, and the loop goes on.
+                        Dim Written As Boolean = False
+                        Try
+                            Written = WriteFile(USB_cb.WriteHandleToUSBDevice, OutDataBuffer, 65, BytesWritten, IntPtr.Zero) 'Blocking function, unless an "overlapped" structure is used
+                        Catch ex As ObjectDisposedException
+                        End Try
+                        If (Written) Then
                             InDataBuffer(0) = 0
                             ' ReadFile runs without an overlapped structure, so this pass of the
                             ' worker blocks until the board sends a report.

@@ -301,8 +301,8 @@ int ReadFile(intptr_t file, unsigned char *buffer, uint32_t count, uint32_t *rea
 
 /* ---- hid.dll ---- */
 
-int HidD_GetSerialNumberString(intptr_t device, void *buffer, int64_t length) {
-    if ((int64_t)to_utf16(SERIAL, sizeof SERIAL, NULL) > length) { errno = ERROR_INSUFFICIENT_BUFFER; return 0; }
+int HidD_GetSerialNumberString(intptr_t device, void *buffer, uint32_t length) {
+    if (to_utf16(SERIAL, sizeof SERIAL, NULL) > length) { errno = ERROR_INSUFFICIENT_BUFFER; return 0; }
     to_utf16(SERIAL, sizeof SERIAL, buffer);
     errno = ERROR_SUCCESS;
     return 1;

@@ -33,6 +33,27 @@ Public Class SettingsTests
             Assert.Equal({"File .hyd not found - loading default values", "File .joy not found - loading default values"}, run.StartMessages)
             Assert.Equal({"42", "2400"}, run.OnUi(Function() {run.Form.TextBoxSlowMotion_S.Text, run.Form.TextBoxAttRidPotenza.Text}))
         End Using
+
+        ' Table version 0.1 with its profiles at hand: the dead-man list shows the stored EV_Boom.
+        saved.tab_sub_ver = 1
+        saved.EV_Boom = 100
+        saved.n_joystick_nome = "TestDeadMan"
+        saved.n_hydraulic_nome = "TestDeadMan"
+        Dim profiles = {".joy", ".hyd"}.Select(Function(ext) Path.Combine(ProgramRun.DefaultDir, "TestDeadMan" & ext)).ToArray()
+        Try
+            For Each target In profiles.Append(dataFile)
+                Write_Data_File(target, saved)
+            Next
+            Using run As New ProgramRun(keepSettings:=True)
+                run.UnlockTabs()
+                Assert.Equal({True, 1}, run.OnUi(Function() New Object() {run.Form.ComboBoxDeadMan.Enabled, run.Form.ComboBoxDeadMan.SelectedIndex}))
+                Assert.Equal(100US, D_Cur.EV_Boom)
+            End Using
+        Finally
+            For Each profile In profiles
+                File.Delete(profile)
+            Next
+        End Try
     End Sub
 
     <Fact>
@@ -221,7 +242,8 @@ Public Class SettingsTests
             run.Click(f.ButtonFirmware)
             run.AnswerDialog(f.OpenFileDialog, bad)
             Assert.Equal("Errore formato file f", run.CloseMessage())
-            Assert.True(run.OnUi(Function() f.ButtonCaricaFirmware.Enabled))
+            ' The failed load emptied the blocks: there is nothing left to upload.
+            Assert.False(run.OnUi(Function() f.ButtonCaricaFirmware.Enabled))
         End Using
     End Sub
 End Class
