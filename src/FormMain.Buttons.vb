@@ -4,7 +4,7 @@ Partial Public Class FormMain
     Private Sub CheckBoxFNR_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxFNR.CheckedChanged
         ' Control changes reach D_Cur only while TX_RX_Data_Phase is not 5; in phase 5 the
         ' checkbox can change without touching the settings.
-        If TX_RX_Data_Phase <> 5 Then
+        If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
             D_Cur.FNR = CheckBoxFNR.Checked
         End If
     End Sub
@@ -155,7 +155,7 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ButtonCaricaFirmware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCaricaFirmware.Click
-        Init_USB_Data = 3
+        Init_USB_Data = INIT_LOAD_FIRMWARE
         ProgressBarLoadFirmware.Value = 0
         ' There is one progress step per memory block, so the maximum is the block count. For
         ' example, a file filling 3 blocks of 512 bytes gives a maximum of 3.
@@ -165,7 +165,7 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ComboBoxDeadMan_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDeadMan.SelectedIndexChanged
-        If TX_RX_Data_Phase <> 5 Then
+        If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
             ' Index 0 gives EV_Boom 0, and any later entry gives 100. AggiornaCombi applies the
             ' same rule.
             If ComboBoxDeadMan.SelectedIndex > 0 Then
@@ -184,7 +184,7 @@ Partial Public Class FormMain
     ''' phase 5.
     ''' </summary>
     Private Sub AggiornaCombi()
-        If TX_RX_Data_Phase <> 5 Then
+        If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
             D_Cur.n_joystick = ComboBoxJoystick.SelectedIndex
             D_Cur.n_joystick_nome = ComboBoxJoystick.Text
             Update_Joystick(D_Cur, True)
@@ -207,7 +207,7 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ButtonSaveFlashCustom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSaveFlashCustom.Click
-        Init_USB_Data = 2
+        Init_USB_Data = WRITE_SETTINGS
     End Sub
 
 End Class

@@ -233,7 +233,7 @@ Partial Public Class FormMain
     ''' </summary>
     Private Sub TextBoxData_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
         ' While the phase is 5, edits are not copied into D_Cur.
-        If TX_RX_Data_Phase = 5 Then Exit Sub
+        If TX_RX_Data_Phase = TX_RX_SETTINGS Then Exit Sub
 
         ' A name such as "TextBox_FNR_4" gives a = 8 and b = 12, so Prefisso is "FNR" and Indice
         ' is 4.

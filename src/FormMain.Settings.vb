@@ -45,13 +45,13 @@ Partial Public Class FormMain
 
             ' The arrays are sized here (6 curve points, 3 valve points) so that
             ' Init_Default_Values can fill them. Read_Data_File below replaces the whole of D_Cur.
-            D_Cur.J_FNR = New Single(5) {}
-            D_Cur.J_W = New Single(5) {}
-            D_Cur.J_T = New Single(5) {}
-            D_Cur.V_1A = New Single(2) {}
-            D_Cur.V_1B = New Single(2) {}
-            D_Cur.V_2A = New Single(2) {}
-            D_Cur.V_2B = New Single(2) {}
+            D_Cur.J_FNR = New Single(N_VAL_JOYSTICKS) {}
+            D_Cur.J_W = New Single(N_VAL_JOYSTICKS) {}
+            D_Cur.J_T = New Single(N_VAL_JOYSTICKS) {}
+            D_Cur.V_1A = New Single(N_VAL_CURRENTS) {}
+            D_Cur.V_1B = New Single(N_VAL_CURRENTS) {}
+            D_Cur.V_2A = New Single(N_VAL_CURRENTS) {}
+            D_Cur.V_2B = New Single(N_VAL_CURRENTS) {}
 
             If (File.Exists(Application.StartupPath + "\Default\def_data.dat")) Then
 
@@ -91,10 +91,10 @@ Partial Public Class FormMain
 
         Init_Data_Handler()
 
-        Init_USB_Data = 0
+        Init_USB_Data = READ_DATA
         USB.InterfaceClassGuid = New Guid("4D1E55B2-F16F-11CF-88CB-001111000030")
         USB.Init_USB(Me, ReadWriteThread)
-        Stato_USB = 0
+        Stato_USB = IDLE_NO_OPERATION
 
         Me.ButtonTestMode.BackColor = System.Drawing.Color.Gray
 

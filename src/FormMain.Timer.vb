@@ -24,21 +24,21 @@ Partial Public Class FormMain
                 '------------------------------------------------------------------------------
                 '*** USB State Machine
                 '------------------------------------------------------------------------------
-                If Stato_USB = 0 Then
+                If Stato_USB = IDLE_NO_OPERATION Then
                     'nuova comunicazione da USB disponibile
                     Select Case TX_RX_Data_Phase
                         ' Idle step. Init_USB_Data picks the next job: 0 live refresh, 1 from
                         ' ButtonLoadFlash (Flag_RW 0), 2 from ButtonSaveFlash (Flag_RW 1), 3
                         ' firmware upload. The values are exclusive, so at most one branch runs
                         ' per tick.
-                        Case 0
+                        Case IDLE_RX_DATA
                             '------------------------------------------------------------------------------
                             '*** Carica nuovamente i dati memorizzati nella scheda o...
-                            If Init_USB_Data = 1 Then
-                                TX_RX_Data_Phase = 5
+                            If Init_USB_Data = READ_SETTINGS Then
+                                TX_RX_Data_Phase = TX_RX_SETTINGS
                                 Obj_To_RW = 0 'Calibration and HydrauliC flow
                                 Flag_RW = 0
-                                Stato_USB = 1
+                                Stato_USB = DATA_ON
                                 ' The flash buttons stay disabled until phase 5 completes, so
                                 ' Init_USB_Data cannot be changed by them mid-transfer. Completion
                                 ' resets it to 0 and enables them again.
@@ -49,20 +49,20 @@ Partial Public Class FormMain
 
 
                             '*** Carica nuovamente i dati memorizzati nella scheda o...
-                            If Init_USB_Data = 2 Then
-                                TX_RX_Data_Phase = 5
+                            If Init_USB_Data = WRITE_SETTINGS Then
+                                TX_RX_Data_Phase = TX_RX_SETTINGS
                                 Obj_To_RW = 0 'Calibration and HydrauliC flow
                                 Flag_RW = 1
-                                Stato_USB = 1
+                                Stato_USB = DATA_ON
                                 ButtonLoadFlash.Enabled = False
                                 ButtonSaveFlash.Enabled = False
                                 ButtonSaveFlashCustom.Enabled = False
                             End If
 
 
-                            If Init_USB_Data = 0 Then
-                                TX_RX_Data_Phase = 1
-                                Stato_USB = 1
+                            If Init_USB_Data = READ_DATA Then
+                                TX_RX_Data_Phase = TX_CORRENTE_USCITE
+                                Stato_USB = DATA_ON
                                 ButtonLoadFlash.Enabled = True
                                 ButtonSaveFlash.Enabled = True
                                 ButtonSaveFlashCustom.Enabled = True
@@ -75,15 +75,15 @@ Partial Public Class FormMain
 
 
                             '*** Carica nuovo firmware
-                            If Init_USB_Data = 3 Then
+                            If Init_USB_Data = INIT_LOAD_FIRMWARE Then
                                 ' Upload counters restart from zero. n_buf drives the progress bar
                                 ' in phases 6 and 7.
                                 n_buf = 0
                                 p_buffer = 0
-                                TX_RX_Data_Phase = 6
-                                Stato_USB = 1
+                                TX_RX_Data_Phase = TX_LOAD_FIRMWARE_BUFFER
+                                Stato_USB = DATA_ON
                             End If
-                        Case 1
+                        Case TX_CORRENTE_USCITE
                             '------------------------------------------------------------------------------
                             '*** Aggiorna i valori in tempo reale delle correnti 
                             '------------------------------------------------------------------------------
@@ -104,13 +104,13 @@ Partial Public Class FormMain
                             ' If neither option is checked, the phase stays at 1 and this step
                             ' repeats on the next handshake. Phases 2 and 4 are handled by the
                             ' same case below.
-                            If RadioButtonPc.Checked = True Then TX_RX_Data_Phase = 4
+                            If RadioButtonPc.Checked = True Then TX_RX_Data_Phase = TX_PC_JOYSTICK
 
-                            If RadioButtonV.Checked = True Then TX_RX_Data_Phase = 2
+                            If RadioButtonV.Checked = True Then TX_RX_Data_Phase = TX_V_JOYSTICK
 
 
-                            Stato_USB = 1
-                        Case 2, 4
+                            Stato_USB = DATA_ON
+                        Case TX_V_JOYSTICK, TX_PC_JOYSTICK
                             '------------------------------------------------------------------------------
                             '*** Aggiorna i valori in tempo reale delle tensioni di ingresso
                             '------------------------------------------------------------------------------
@@ -153,10 +153,10 @@ Partial Public Class FormMain
                             TextBoxAssVRidPotenza.Text = Format(Corrente_Uscite(3), "0.00")
 
                             '*** Torna nella sezione di aggiornamento dei valori
-                            TX_RX_Data_Phase = 3
-                            Stato_USB = 1
+                            TX_RX_Data_Phase = TX_IN_OUT
+                            Stato_USB = DATA_ON
 
-                        Case 3
+                        Case TX_IN_OUT
 
                             '------------------------------------------------------------------------------
                             '*** Aggiorna i valori delle variabili delgi ingressi e delle uscite e di stato del sistema
@@ -256,69 +256,69 @@ Partial Public Class FormMain
                             ' and 160 codes, and bit 10 is listed in none of them. Example:
                             ' Alarm_C_Under = 5 (bits 0 and 2) lists 141 and 181.
                             ListBoxAlarm.Items.Clear()
-                            If (Al.Alarm_Flag And 1UL) > 0 Then ListBoxAlarm.Items.Add(110)
-                            If (Al.Alarm_Flag And 2UL) > 0 Then ListBoxAlarm.Items.Add(114)
-                            If (Al.Alarm_Flag And 4UL) > 0 Then ListBoxAlarm.Items.Add(118)
-                            If (Al.Alarm_Flag And 8UL) > 0 Then ListBoxAlarm.Items.Add(30)
-                            If (Al.Alarm_Flag And 128UL) > 0 Then ListBoxAlarm.Items.Add(101)
-                            If (Al.Alarm_Flag And 512UL) > 0 Then ListBoxAlarm.Items.Add(25)
+                            If (Al.Alarm_Flag And 1UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_Flag_bit0)
+                            If (Al.Alarm_Flag And 2UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_Flag_bit1)
+                            If (Al.Alarm_Flag And 4UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_Flag_bit2)
+                            If (Al.Alarm_Flag And 8UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_Flag_bit3)
+                            If (Al.Alarm_Flag And 128UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_Flag_bit7)
+                            If (Al.Alarm_Flag And 512UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_Flag_bit9)
 
-                            If (Al.Alarm_C_Over And 1UL) > 0 Then ListBoxAlarm.Items.Add(140)
-                            If (Al.Alarm_C_Over And 2UL) > 0 Then ListBoxAlarm.Items.Add(170)
-                            If (Al.Alarm_C_Over And 4UL) > 0 Then ListBoxAlarm.Items.Add(180)
-                            If (Al.Alarm_C_Over And 8UL) > 0 Then ListBoxAlarm.Items.Add(190)
-                            If (Al.Alarm_C_Over And 16UL) > 0 Then ListBoxAlarm.Items.Add(200)
-                            If (Al.Alarm_C_Over And 32UL) > 0 Then ListBoxAlarm.Items.Add(210)
-                            If (Al.Alarm_C_Over And 64UL) > 0 Then ListBoxAlarm.Items.Add(220)
-                            If (Al.Alarm_C_Over And 128UL) > 0 Then ListBoxAlarm.Items.Add(230)
-                            If (Al.Alarm_C_Over And 256UL) > 0 Then ListBoxAlarm.Items.Add(150)
-                            If (Al.Alarm_C_Over And 512UL) > 0 Then ListBoxAlarm.Items.Add(160)
-                            If (Al.Alarm_C_Over And 2048UL) > 0 Then ListBoxAlarm.Items.Add(240)
+                            If (Al.Alarm_C_Over And 1UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit0)
+                            If (Al.Alarm_C_Over And 2UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit1)
+                            If (Al.Alarm_C_Over And 4UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit2)
+                            If (Al.Alarm_C_Over And 8UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit3)
+                            If (Al.Alarm_C_Over And 16UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit4)
+                            If (Al.Alarm_C_Over And 32UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit5)
+                            If (Al.Alarm_C_Over And 64UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit6)
+                            If (Al.Alarm_C_Over And 128UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit7)
+                            If (Al.Alarm_C_Over And 256UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit8)
+                            If (Al.Alarm_C_Over And 512UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit9)
+                            If (Al.Alarm_C_Over And 2048UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Over_bit11)
 
-                            If (Al.Alarm_C_Under And 1UL) > 0 Then ListBoxAlarm.Items.Add(141)
-                            If (Al.Alarm_C_Under And 2UL) > 0 Then ListBoxAlarm.Items.Add(171)
-                            If (Al.Alarm_C_Under And 4UL) > 0 Then ListBoxAlarm.Items.Add(181)
-                            If (Al.Alarm_C_Under And 8UL) > 0 Then ListBoxAlarm.Items.Add(191)
-                            If (Al.Alarm_C_Under And 16UL) > 0 Then ListBoxAlarm.Items.Add(201)
-                            If (Al.Alarm_C_Under And 32UL) > 0 Then ListBoxAlarm.Items.Add(211)
-                            If (Al.Alarm_C_Under And 64UL) > 0 Then ListBoxAlarm.Items.Add(221)
-                            If (Al.Alarm_C_Under And 128UL) > 0 Then ListBoxAlarm.Items.Add(231)
-                            If (Al.Alarm_C_Under And 256UL) > 0 Then ListBoxAlarm.Items.Add(151)
-                            If (Al.Alarm_C_Under And 512UL) > 0 Then ListBoxAlarm.Items.Add(161)
-                            If (Al.Alarm_C_Under And 2048UL) > 0 Then ListBoxAlarm.Items.Add(241)
+                            If (Al.Alarm_C_Under And 1UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit0)
+                            If (Al.Alarm_C_Under And 2UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit1)
+                            If (Al.Alarm_C_Under And 4UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit2)
+                            If (Al.Alarm_C_Under And 8UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit3)
+                            If (Al.Alarm_C_Under And 16UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit4)
+                            If (Al.Alarm_C_Under And 32UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit5)
+                            If (Al.Alarm_C_Under And 64UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit6)
+                            If (Al.Alarm_C_Under And 128UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit7)
+                            If (Al.Alarm_C_Under And 256UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit8)
+                            If (Al.Alarm_C_Under And 512UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit9)
+                            If (Al.Alarm_C_Under And 2048UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Under_bit11)
 
-                            If (Al.Alarm_C_Max And 1UL) > 0 Then ListBoxAlarm.Items.Add(142)
-                            If (Al.Alarm_C_Max And 2UL) > 0 Then ListBoxAlarm.Items.Add(172)
-                            If (Al.Alarm_C_Max And 4UL) > 0 Then ListBoxAlarm.Items.Add(182)
-                            If (Al.Alarm_C_Max And 8UL) > 0 Then ListBoxAlarm.Items.Add(192)
-                            If (Al.Alarm_C_Max And 16UL) > 0 Then ListBoxAlarm.Items.Add(202)
-                            If (Al.Alarm_C_Max And 32UL) > 0 Then ListBoxAlarm.Items.Add(212)
-                            If (Al.Alarm_C_Max And 64UL) > 0 Then ListBoxAlarm.Items.Add(222)
-                            If (Al.Alarm_C_Max And 128UL) > 0 Then ListBoxAlarm.Items.Add(232)
-                            If (Al.Alarm_C_Max And 256UL) > 0 Then ListBoxAlarm.Items.Add(152)
-                            If (Al.Alarm_C_Max And 512UL) > 0 Then ListBoxAlarm.Items.Add(162)
-                            If (Al.Alarm_C_Max And 2048UL) > 0 Then ListBoxAlarm.Items.Add(242)
+                            If (Al.Alarm_C_Max And 1UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit0)
+                            If (Al.Alarm_C_Max And 2UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit1)
+                            If (Al.Alarm_C_Max And 4UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit2)
+                            If (Al.Alarm_C_Max And 8UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit3)
+                            If (Al.Alarm_C_Max And 16UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit4)
+                            If (Al.Alarm_C_Max And 32UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit5)
+                            If (Al.Alarm_C_Max And 64UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit6)
+                            If (Al.Alarm_C_Max And 128UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit7)
+                            If (Al.Alarm_C_Max And 256UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit8)
+                            If (Al.Alarm_C_Max And 512UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit9)
+                            If (Al.Alarm_C_Max And 2048UL) > 0 Then ListBoxAlarm.Items.Add(Alarm_C_Max_bit11)
 
                             'Aggiorna il numero della versione caricata sulla MC:
                             TextBoxVer.Text = Versione
 
                             'Esce dalla sequenza di aggiornamento
-                            TX_RX_Data_Phase = 11
-                            Stato_USB = 1
+                            TX_RX_Data_Phase = TX_TEST_MODE
+                            Stato_USB = DATA_ON
 
                         ' This step does not set Stato_USB to 1, unlike the other steps, so the
                         ' next tick goes straight to phase 0.
-                        Case 11
+                        Case TX_TEST_MODE
                             '------------------------------------------------------------------------------
                             '*** verifica se ci sono comandi di reset di blocco macchina
                             '------------------------------------------------------------------------------
 
-                            TX_RX_Data_Phase = 0
+                            TX_RX_Data_Phase = IDLE_RX_DATA
                         ' One block per pass. Obj_To_RW starts at 0 and is raised before the
                         ' check, and Stato_USB is set to 1, so the next block waits until
                         ' Stato_USB is back at 0. The transfer ends when the count reaches 10 for
                         ' table version 0.0 and 12 for any other version.
-                        Case 5
+                        Case TX_RX_SETTINGS
                             '------------------------------------------------------------------------------
                             '*** Carica nuovamente i dati memorizzati nella scheda
                             '*** N.B. Caricamento solo della sezione
@@ -335,7 +335,7 @@ Partial Public Class FormMain
 
                             '*** Legge dalla scheda
                             Obj_To_RW += 1
-                            Stato_USB = 1
+                            Stato_USB = DATA_ON
                             If D_Cur.tab_sub_ver = 0 And D_Cur.tab_ver = 0 Then
                                 If Flag_RW = 0 Then
                                     '*** Calibration and hydralic flow
@@ -347,24 +347,24 @@ Partial Public Class FormMain
                                         Update_Joystick(D_Cur, False) '*** Aggiorna la sequenza per la scelta della porta
                                         Update_Opzioni(False) '*** Aggiorna le opzioni
 
-                                        TX_RX_Data_Phase = 0
-                                        Init_USB_Data = 0
+                                        TX_RX_Data_Phase = IDLE_RX_DATA
+                                        Init_USB_Data = READ_DATA
                                         ButtonLoadFlash.Enabled = True
                                         ButtonSaveFlash.Enabled = True
                                         ButtonSaveFlashCustom.Enabled = True
-                                        Stato_USB = 0
+                                        Stato_USB = IDLE_NO_OPERATION
                                     End If
                                 ElseIf Flag_RW = 1 Then
                                     If (Obj_To_RW = 10) Then
                                         ' State is reset before the save dialog below opens, so
                                         ' the write counts as finished whether the file is saved
                                         ' or the dialog is cancelled.
-                                        TX_RX_Data_Phase = 0
-                                        Init_USB_Data = 0
+                                        TX_RX_Data_Phase = IDLE_RX_DATA
+                                        Init_USB_Data = READ_DATA
                                         ButtonLoadFlash.Enabled = True
                                         ButtonSaveFlash.Enabled = True
                                         ButtonSaveFlashCustom.Enabled = True
-                                        Stato_USB = 0
+                                        Stato_USB = IDLE_NO_OPERATION
 
                                         '*** Salva anche il file Data.dat
                                         Save_Data_File(Trim(Me.TextBoxModel.Text) & "_" & Trim(Me.TextBoxSerial.Text))
@@ -381,22 +381,22 @@ Partial Public Class FormMain
                                         Update_Joystick(D_Cur, False) '*** Aggiorna la sequenza per la scelta della porta
                                         Update_Opzioni(False) '*** Aggiorna le opzioni
 
-                                        TX_RX_Data_Phase = 0
-                                        Init_USB_Data = 0
+                                        TX_RX_Data_Phase = IDLE_RX_DATA
+                                        Init_USB_Data = READ_DATA
                                         ButtonLoadFlash.Enabled = True
                                         ButtonSaveFlash.Enabled = True
                                         ButtonSaveFlashCustom.Enabled = True
-                                        Stato_USB = 0
+                                        Stato_USB = IDLE_NO_OPERATION
 
                                     End If
                                 ElseIf Flag_RW = 1 Then
                                     If (Obj_To_RW = 12) Then
-                                        TX_RX_Data_Phase = 0
-                                        Init_USB_Data = 0
+                                        TX_RX_Data_Phase = IDLE_RX_DATA
+                                        Init_USB_Data = READ_DATA
                                         ButtonLoadFlash.Enabled = True
                                         ButtonSaveFlash.Enabled = True
                                         ButtonSaveFlashCustom.Enabled = True
-                                        Stato_USB = 0
+                                        Stato_USB = IDLE_NO_OPERATION
 
                                         '*** Salva anche il file Data.dat
                                         Save_Data_File(Trim(Me.TextBoxModel.Text) & "_" & Trim(Me.TextBoxSerial.Text))
@@ -406,27 +406,27 @@ Partial Public Class FormMain
 
                             End If
 
-                        Case 6
-                        Case 7
-                        Case 8
+                        Case TX_LOAD_FIRMWARE_BUFFER
+                        Case TX_WRITE_FIRMWARE_BUFFER
+                        Case TX_END_LOAD_FIRMWARE
                         Case 9
                         Case 10
 
                     End Select
                     '------------------------------------------------------------------------------
-                ElseIf Stato_USB = 1 Then
+                ElseIf Stato_USB = DATA_ON Then
                     '------------------------------------------------------------------------------
                     Select Case TX_RX_Data_Phase
-                        Case 6, 7 'Inizia / parte il caricamento firmware
+                        Case TX_LOAD_FIRMWARE_BUFFER, TX_WRITE_FIRMWARE_BUFFER 'Inizia / parte il caricamento firmware
                             'aggiorna la progress bar di invio dati
                             ProgressBarLoadFirmware.Value = n_buf
 
                         ' The upload ends here. State goes back to idle with no pending request,
                         ' and the tab control is enabled again.
-                        Case 8 'termina caricamento firmware
-                            Stato_USB = 0
-                            TX_RX_Data_Phase = 0
-                            Init_USB_Data = 0
+                        Case TX_END_LOAD_FIRMWARE 'termina caricamento firmware
+                            Stato_USB = IDLE_NO_OPERATION
+                            TX_RX_Data_Phase = IDLE_RX_DATA
+                            Init_USB_Data = READ_DATA
                             ProgressBarLoadFirmware.Visible = False
                             TabControlMain.Enabled = True
                         Case 9
@@ -458,9 +458,9 @@ Partial Public Class FormMain
                 ' The state is reset on every tick without a connection. Any transfer in progress
                 ' is dropped, and a reconnect always starts from the idle step with no pending
                 ' request.
-                TX_RX_Data_Phase = 0
-                Stato_USB = 0
-                Init_USB_Data = 0
+                TX_RX_Data_Phase = IDLE_RX_DATA
+                Stato_USB = IDLE_NO_OPERATION
+                Init_USB_Data = READ_DATA
             End If
 
         Catch ex As Exception
@@ -507,7 +507,7 @@ Partial Public Class FormMain
     Private Sub ComboBoxJoystick_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxJoystick.SelectedIndexChanged
         ' While phase 5 runs, D_Cur is being filled from the board, so control changes are not
         ' copied back into it. Every handler that writes to D_Cur uses the same guard.
-        If TX_RX_Data_Phase <> 5 Then
+        If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
             D_Cur.n_joystick = ComboBoxJoystick.SelectedIndex
             D_Cur.n_joystick_nome = ComboBoxJoystick.Text
             Update_Joystick(D_Cur, True)
@@ -517,14 +517,14 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ComboBoxJoystickTipo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxJoystickTipo.SelectedIndexChanged
-        If TX_RX_Data_Phase <> 5 Then
+        If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
             D_Cur.tipo_joystick = ComboBoxJoystickTipo.SelectedIndex
         End If
 
     End Sub
 
     Private Sub ComboBoxHydraulic_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxHydraulic.SelectedIndexChanged
-        If TX_RX_Data_Phase <> 5 Then
+        If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
             D_Cur.n_hydraulic = ComboBoxHydraulic.SelectedIndex
             D_Cur.n_hydraulic_nome = ComboBoxHydraulic.Text
             Update_Hydraulic(D_Cur, True)
@@ -533,7 +533,7 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ComboBoxEngine_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEngine.SelectedIndexChanged
-        If TX_RX_Data_Phase <> 5 Then
+        If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
             D_Cur.n_engine = ComboBoxEngine.SelectedIndex
         End If
 
@@ -544,7 +544,7 @@ Partial Public Class FormMain
         ' second pass is already within the limit, so it stops there. Example: 25 characters keep
         ' the first 20.
         If Len(TextBoxModel.Text) > 20 Then TextBoxModel.Text = Mid(TextBoxModel.Text, 1, 20)
-        If TX_RX_Data_Phase <> 5 Then
+        If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
             D_Cur.model = TextBoxModel.Text
         End If
     End Sub
@@ -552,7 +552,7 @@ Partial Public Class FormMain
     Private Sub TextBoxSerial_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxSerial.TextChanged
         ' Same 20-character cap as the model field.
         If Len(TextBoxSerial.Text) > 20 Then TextBoxSerial.Text = Mid(TextBoxSerial.Text, 1, 20)
-        If TX_RX_Data_Phase <> 5 Then
+        If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
             D_Cur.serial_number = TextBoxSerial.Text
         End If
     End Sub
@@ -582,7 +582,7 @@ Partial Public Class FormMain
 
     Private Sub ButtonLoadFlash_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLoadFlash.Click
         ' This only raises the request. The timer starts it at the next idle step while connected.
-        Init_USB_Data = 1
+        Init_USB_Data = READ_SETTINGS
 
     End Sub
 
@@ -590,11 +590,11 @@ Partial Public Class FormMain
         ' Runs before the request is raised, so its work is finished before the timer can start
         ' the write.
         AggiornaCombi()
-        Init_USB_Data = 2
+        Init_USB_Data = WRITE_SETTINGS
     End Sub
 
     Private Sub CheckBoxPTO_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxPTO.CheckedChanged
-        If TX_RX_Data_Phase <> 5 Then
+        If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
             D_Cur.PTO = CheckBoxPTO.Checked
         End If
 

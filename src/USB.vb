@@ -155,7 +155,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
 
         Dim DeviceNotificationFilter As New DEV_BROADCAST_DEVICEINTERFACE
         'Fill in the data structure that tells Windows what kind of device notifications we are interested in receiving (in this case, just the notifications for this specific HID device)
-        DeviceNotificationFilter.dbcc_devicetype = 5
+        DeviceNotificationFilter.dbcc_devicetype = DBT_DEVTYP_DEVICEINTERFACE
         ' dbcc_size must equal the marshalled size of the structure, including the one-character
         ' name.
         DeviceNotificationFilter.dbcc_size = Marshal.SizeOf(DeviceNotificationFilter)
@@ -196,7 +196,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                 ' 255 bytes hold 127 wide characters, which is a serial number of up to 126
                 ' characters plus the terminating null.
                 AttachedDeviceSerialNumber = Marshal.AllocHGlobal(BufferLength)
-                If HidD_GetSerialNumberString(USB_cb.ReadHandleToUSBDevice, AttachedDeviceSerialNumber, 255) Then
+                If HidD_GetSerialNumberString(USB_cb.ReadHandleToUSBDevice, AttachedDeviceSerialNumber, BufferLength) Then
                     ' PtrToStringAuto reads the buffer as Unicode on Windows and stops at the
                     ' first null.
                     USB_cb.strSerialNumber = Marshal.PtrToStringAuto(AttachedDeviceSerialNumber)
@@ -534,15 +534,15 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                 '1 ' Sono nel ciclo normale, mando e ricevo dati
                 '0 ' Mando lo standby
                 Select Case Stato_USB
-                    Case 0
+                    Case IDLE_NO_OPERATION
                         Thread.Sleep(50)
-                    Case 1  ' mando dati
+                    Case DATA_ON  ' mando dati
                         OutDataBuffer(0) = 0
                         ' Byte 1 is the command and equals the current phase. The reply is decoded
                         ' below by its own byte 1, using the same codes.
                         OutDataBuffer(1) = TX_RX_Data_Phase
                         Select Case TX_RX_Data_Phase
-                            Case 5 ' mando un dato
+                            Case TX_RX_SETTINGS ' mando un dato
                                 OutDataBuffer(2) = Obj_To_RW
                                 OutDataBuffer(3) = Flag_RW
                                 ' Flag_RW 0 asks for table Obj_To_RW and fills the payload with
@@ -554,7 +554,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                     Next
                                 ElseIf OutDataBuffer(3) = 1 Then   ' scrivo
                                     Select Case Obj_To_RW
-                                        Case 0
+                                        Case TX_RX_JOYSTICK_T
                                             ' Each six-Single table takes 4 bytes per entry from
                                             ' byte 4, so entry k lands at 4 + 4k; entry 5 is at
                                             ' bytes 24 to 27. BitConverter uses the machine byte
@@ -565,35 +565,35 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_T(3)), 0, OutDataBuffer, 16, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_T(4)), 0, OutDataBuffer, 20, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_T(5)), 0, OutDataBuffer, 24, 4)
-                                        Case 1
+                                        Case TX_RX_JOYSTICK_W
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_W(0)), 0, OutDataBuffer, 4, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_W(1)), 0, OutDataBuffer, 8, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_W(2)), 0, OutDataBuffer, 12, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_W(3)), 0, OutDataBuffer, 16, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_W(4)), 0, OutDataBuffer, 20, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_W(5)), 0, OutDataBuffer, 24, 4)
-                                        Case 2
+                                        Case TX_RX_JOYSTICK_FNR
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_FNR(0)), 0, OutDataBuffer, 4, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_FNR(1)), 0, OutDataBuffer, 8, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_FNR(2)), 0, OutDataBuffer, 12, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_FNR(3)), 0, OutDataBuffer, 16, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_FNR(4)), 0, OutDataBuffer, 20, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.J_FNR(5)), 0, OutDataBuffer, 24, 4)
-                                        Case 3
+                                        Case TX_RX_V_1A
                                             ' Three-Single tables occupy bytes 4 to 15 with the
                                             ' same 4-byte spacing.
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_1A(0)), 0, OutDataBuffer, 4, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_1A(1)), 0, OutDataBuffer, 8, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_1A(2)), 0, OutDataBuffer, 12, 4)
-                                        Case 4
+                                        Case TX_RX_V_1B
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_1B(0)), 0, OutDataBuffer, 4, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_1B(1)), 0, OutDataBuffer, 8, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_1B(2)), 0, OutDataBuffer, 12, 4)
-                                        Case 5
+                                        Case TX_RX_V_2A
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_2A(0)), 0, OutDataBuffer, 4, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_2A(1)), 0, OutDataBuffer, 8, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_2A(2)), 0, OutDataBuffer, 12, 4)
-                                        Case 6
+                                        Case TX_RX_V_2B
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_2B(0)), 0, OutDataBuffer, 4, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_2B(1)), 0, OutDataBuffer, 8, 4)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.V_2B(2)), 0, OutDataBuffer, 12, 4)
@@ -603,7 +603,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                         ' Four 2-byte values follow at 16 to 23, then Singles at
                                         ' 24 and 28. Three 2-byte values sit at 32 to 37 and a
                                         ' Single at 38 to 41.
-                                        Case 7    ' Parametri macchina: Numero joystick, tipo joystick, numero motori, numero motori, presenza pto, versione e sotto versione
+                                        Case TX_RX_OPZIONI    ' Parametri macchina: Numero joystick, tipo joystick, numero motori, numero motori, presenza pto, versione e sotto versione
                                             OutDataBuffer(4) = D_Cur.n_joystick
                                             OutDataBuffer(5) = D_Cur.tipo_joystick
                                             OutDataBuffer(6) = D_Cur.n_hydraulic
@@ -627,9 +627,9 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                             Array.Copy(BitConverter.GetBytes(D_Cur.dec_rampa_lento), 0, OutDataBuffer, 34, 2)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.Delay_Dead_Man), 0, OutDataBuffer, 36, 2)
                                             Array.Copy(BitConverter.GetBytes(D_Cur.Delta_err_Joystick), 0, OutDataBuffer, 38, 4)
-                                        Case 11
+                                        Case TX_RX_OPZIONI_EXT
                                             Array.Copy(BitConverter.GetBytes(D_Cur.EV_Boom), 0, OutDataBuffer, 4, 2)
-                                        Case 8
+                                        Case TX_RX_MODEL
                                             ' The model is padded with spaces to exactly 20
                                             ' characters, and the padded value is written back
                                             ' into D_Cur.model. For example, "AB" is sent as "AB"
@@ -640,7 +640,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                             ' non-ASCII characters into '?'. So the byte count
                                             ' equals Len and fits in bytes 4 to 23.
                                             If Len(D_Cur.model) <= 20 Then Array.Copy(Encoding.ASCII.GetBytes(D_Cur.model), 0, OutDataBuffer, 4, Len(D_Cur.model))
-                                        Case 9
+                                        Case TX_RX_SERIAL_NUMBER
                                             ' Bytes 4 to 23 are cleared first, so a serial number
                                             ' longer than 20 characters, which is not copied, goes
                                             ' out as zeros.
@@ -652,8 +652,8 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                             ' Test mode step. Byte 2 is 1 with the 4-byte output word at bytes 3
                             ' to 6, or 0 when test mode is off. The remaining bytes keep what the
                             ' previous report left there.
-                            Case 11
-                                OutDataBuffer(1) = 11
+                            Case TX_TEST_MODE
+                                OutDataBuffer(1) = TX_TEST_MODE
                                 If Dati.Test_Mode Then
                                     OutDataBuffer(2) = 1 'Modalita test
                                     Array.Copy(BitConverter.GetBytes(Dati.Stato_Out), 0, OutDataBuffer, 3, 4)
@@ -664,8 +664,8 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                             ' first, and bytes 4 to 35 carry the next 32 bytes of block n_buf. For
                             ' example, p_buffer = 480 gives bytes 1 and 224, which is the last
                             ' chunk of a 512-byte block.
-                            Case 6
-                                OutDataBuffer(1) = 6
+                            Case TX_LOAD_FIRMWARE_BUFFER
+                                OutDataBuffer(1) = TX_LOAD_FIRMWARE_BUFFER
                                 ' p_buffer stays below 512, so the high byte is only 0 or 1.
                                 OutDataBuffer(2) = p_buffer \ 256
                                 OutDataBuffer(3) = p_buffer Mod 256
@@ -677,9 +677,9 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                             ' index, both high byte first. The 4-byte base address follows from
                             ' byte 6. With three blocks the upper bound is 2, so bytes 2 and 3 are
                             ' 0 and 2.
-                            Case 7
+                            Case TX_WRITE_FIRMWARE_BUFFER
                                 If n_buf <= buf_prog.GetUpperBound(0) Then
-                                    OutDataBuffer(1) = 7
+                                    OutDataBuffer(1) = TX_WRITE_FIRMWARE_BUFFER
                                     OutDataBuffer(2) = buf_prog.GetUpperBound(0) \ 256
                                     OutDataBuffer(3) = buf_prog.GetUpperBound(0) Mod 256
                                     OutDataBuffer(4) = n_buf \ 256
@@ -708,7 +708,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                 Select Case InDataBuffer(1)
                                     ' Reply 1 holds seven Singles at 2 to 29, four Int16 at 30 to
                                     ' 37 and four Singles at 38 to 53.
-                                    Case 1  ' mando dati 3A B B R Out 1(byte per le uscite che parlano modale)
+                                    Case TX_CORRENTE_USCITE  ' mando dati 3A B B R Out 1(byte per le uscite che parlano modale)
                                         Corrente_PWM(0) = BitConverter.ToSingle(InDataBuffer, 2)
                                         Corrente_PWM(1) = BitConverter.ToSingle(InDataBuffer, 6)
                                         Corrente_PWM(2) = BitConverter.ToSingle(InDataBuffer, 10)
@@ -726,7 +726,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                         PC_PWM_Out(3) = BitConverter.ToSingle(InDataBuffer, 50)
                                     ' Replies 2 and 4 share one layout: eight Singles at 2 to 33,
                                     ' then six Singles at 34 to 57.
-                                    Case 2, 4   ' mando dati  2 H 7 R V-J C-out
+                                    Case TX_V_JOYSTICK, TX_PC_JOYSTICK   ' mando dati  2 H 7 R V-J C-out
                                         V_Joystick(0) = BitConverter.ToSingle(InDataBuffer, 2)
                                         V_Joystick(1) = BitConverter.ToSingle(InDataBuffer, 6)
                                         V_Joystick(2) = BitConverter.ToSingle(InDataBuffer, 10)
@@ -745,7 +745,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                     ' bytes at 18 to 25. Three more UInt32 follow at 26, 30 and
                                     ' 34, then Singles at 38 and 42. The alarm code is at 46 and
                                     ' the firmware version at 47 and 48.
-                                    Case 3  ' mando dati R InPin R-OutPin Fl ALFlags
+                                    Case TX_IN_OUT  ' mando dati R InPin R-OutPin Fl ALFlags
                                         Stato_In = BitConverter.ToUInt32(InDataBuffer, 2) ' lo stato degli Ingressi , il primo Byte è lo stato dei pulsanti della tastiera +5V e +12V
                                         ' In test mode the outputs are driven from this program,
                                         ' so the output word reported by the board is not copied
@@ -773,50 +773,50 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                         D_Cur.n_hydraulic_nome = ""
                                         D_Cur.n_joystick_nome = ""
                                         D_Cur.tipo_joystick_nome = ""
-                                    Case 5
+                                    Case TX_RX_SETTINGS
                                         ' Only read replies (byte 3 = 0) update D_Cur, with byte 2
                                         ' naming the table in the same layout used for writing.
                                         ' Write replies change nothing here.
                                         If InDataBuffer(3) = 0 Then      ' Leggo
                                             Select Case InDataBuffer(2)
-                                                Case 0
+                                                Case TX_RX_JOYSTICK_T
                                                     D_Cur.J_T(0) = BitConverter.ToSingle(InDataBuffer, 4)
                                                     D_Cur.J_T(1) = BitConverter.ToSingle(InDataBuffer, 8)
                                                     D_Cur.J_T(2) = BitConverter.ToSingle(InDataBuffer, 12)
                                                     D_Cur.J_T(3) = BitConverter.ToSingle(InDataBuffer, 16)
                                                     D_Cur.J_T(4) = BitConverter.ToSingle(InDataBuffer, 20)
                                                     D_Cur.J_T(5) = BitConverter.ToSingle(InDataBuffer, 24)
-                                                Case 1
+                                                Case TX_RX_JOYSTICK_W
                                                     D_Cur.J_W(0) = BitConverter.ToSingle(InDataBuffer, 4)
                                                     D_Cur.J_W(1) = BitConverter.ToSingle(InDataBuffer, 8)
                                                     D_Cur.J_W(2) = BitConverter.ToSingle(InDataBuffer, 12)
                                                     D_Cur.J_W(3) = BitConverter.ToSingle(InDataBuffer, 16)
                                                     D_Cur.J_W(4) = BitConverter.ToSingle(InDataBuffer, 20)
                                                     D_Cur.J_W(5) = BitConverter.ToSingle(InDataBuffer, 24)
-                                                Case 2
+                                                Case TX_RX_JOYSTICK_FNR
                                                     D_Cur.J_FNR(0) = BitConverter.ToSingle(InDataBuffer, 4)
                                                     D_Cur.J_FNR(1) = BitConverter.ToSingle(InDataBuffer, 8)
                                                     D_Cur.J_FNR(2) = BitConverter.ToSingle(InDataBuffer, 12)
                                                     D_Cur.J_FNR(3) = BitConverter.ToSingle(InDataBuffer, 16)
                                                     D_Cur.J_FNR(4) = BitConverter.ToSingle(InDataBuffer, 20)
                                                     D_Cur.J_FNR(5) = BitConverter.ToSingle(InDataBuffer, 24)
-                                                Case 3
+                                                Case TX_RX_V_1A
                                                     D_Cur.V_1A(0) = BitConverter.ToSingle(InDataBuffer, 4)
                                                     D_Cur.V_1A(1) = BitConverter.ToSingle(InDataBuffer, 8)
                                                     D_Cur.V_1A(2) = BitConverter.ToSingle(InDataBuffer, 12)
-                                                Case 4
+                                                Case TX_RX_V_1B
                                                     D_Cur.V_1B(0) = BitConverter.ToSingle(InDataBuffer, 4)
                                                     D_Cur.V_1B(1) = BitConverter.ToSingle(InDataBuffer, 8)
                                                     D_Cur.V_1B(2) = BitConverter.ToSingle(InDataBuffer, 12)
-                                                Case 5
+                                                Case TX_RX_V_2A
                                                     D_Cur.V_2A(0) = BitConverter.ToSingle(InDataBuffer, 4)
                                                     D_Cur.V_2A(1) = BitConverter.ToSingle(InDataBuffer, 8)
                                                     D_Cur.V_2A(2) = BitConverter.ToSingle(InDataBuffer, 12)
-                                                Case 6
+                                                Case TX_RX_V_2B
                                                     D_Cur.V_2B(0) = BitConverter.ToSingle(InDataBuffer, 4)
                                                     D_Cur.V_2B(1) = BitConverter.ToSingle(InDataBuffer, 8)
                                                     D_Cur.V_2B(2) = BitConverter.ToSingle(InDataBuffer, 12)
-                                                Case 7    ' : Parametri macchina: Numero joystick, tipo joystick, numero motori, numero motori, presenza pto, versione e sotto versione
+                                                Case TX_RX_OPZIONI    ' : Parametri macchina: Numero joystick, tipo joystick, numero motori, numero motori, presenza pto, versione e sotto versione
                                                     D_Cur.n_joystick = InDataBuffer(4)
                                                     D_Cur.tipo_joystick = InDataBuffer(5)
                                                     D_Cur.n_hydraulic = InDataBuffer(6)
@@ -836,22 +836,22 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                                     D_Cur.dec_rampa_lento = BitConverter.ToUInt16(InDataBuffer, 34)
                                                     D_Cur.Delay_Dead_Man = BitConverter.ToUInt16(InDataBuffer, 36)
                                                     D_Cur.Delta_err_Joystick = BitConverter.ToSingle(InDataBuffer, 38)
-                                                Case 11
+                                                Case TX_RX_OPZIONI_EXT
                                                     D_Cur.EV_Boom = BitConverter.ToUInt16(InDataBuffer, 4)
-                                                Case 8
+                                                Case TX_RX_MODEL
                                                     ' The 20 bytes are kept as received, padding spaces
                                                     ' included. A model that was written and then read
                                                     ' back returns as the same 20-character string.
                                                     D_Cur.model = Encoding.ASCII.GetString(InDataBuffer, 4, 20)
                                                     Array.Clear(InDataBuffer, 4, 20)
-                                                Case 9
+                                                Case TX_RX_SERIAL_NUMBER
                                                     D_Cur.serial_number = Encoding.ASCII.GetString(InDataBuffer, 4, 20)
                                                     Array.Clear(InDataBuffer, 4, 20)
-                                                Case 12
+                                                Case TX_RX_SPECIAL_2
                                             End Select
                                         End If
-                                    Case 11
-                                    Case 6
+                                    Case TX_TEST_MODE
+                                    Case TX_LOAD_FIRMWARE_BUFFER
                                         ' Only an acknowledgement with byte 2 = 1 advances the
                                         ' offset. Any other value leaves p_buffer unchanged, so
                                         ' the same chunk is sent again on the next pass.
@@ -863,10 +863,10 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                             ' past the end of b_prog.
                                             If p_buffer = 512 Then
                                                 p_buffer = 0
-                                                TX_RX_Data_Phase = 7
+                                                TX_RX_Data_Phase = TX_WRITE_FIRMWARE_BUFFER
                                             End If
                                         End If
-                                    Case 7
+                                    Case TX_WRITE_FIRMWARE_BUFFER
                                         If InDataBuffer(2) = 1 Then
                                             ' When the header of the last block is acknowledged,
                                             ' the phase becomes 8, and the next exchange sends the
@@ -874,9 +874,9 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                                             ' from offset 0 in the data step.
                                             If n_buf < buf_prog.GetUpperBound(0) Then
                                                 n_buf += 1
-                                                TX_RX_Data_Phase = 6
+                                                TX_RX_Data_Phase = TX_LOAD_FIRMWARE_BUFFER
                                             Else
-                                                TX_RX_Data_Phase = 8
+                                                TX_RX_Data_Phase = TX_END_LOAD_FIRMWARE
                                             End If
                                         End If
                                 End Select
@@ -889,8 +889,8 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                         ' chunk without anything else setting Stato_USB to 1 again. After a failed
                         ' WriteFile no read happens, so InDataBuffer(1) still holds the previous
                         ' reply, and an upload step is retried on the next pass.
-                        If InDataBuffer(1) <> 6 And InDataBuffer(1) <> 7 Then
-                            Stato_USB = 0
+                        If InDataBuffer(1) <> TX_LOAD_FIRMWARE_BUFFER And InDataBuffer(1) <> TX_WRITE_FIRMWARE_BUFFER Then
+                            Stato_USB = IDLE_NO_OPERATION
                         End If
                     Case Else
                 End Select
