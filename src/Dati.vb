@@ -198,8 +198,7 @@ Module Dati
             bf.Binder = New Dati_salvati_Binder
             Dim b As Byte() = My.Computer.FileSystem.ReadAllBytes(s_file)
 
-            Dim dato As Dati_salvati = DirectCast(bf.Deserialize(New MemoryStream(b)), Dati_salvati)
-            Return dato
+            Return DirectCast(bf.Deserialize(New MemoryStream(b)), Dati_salvati)
         Catch ex As Exception
             MsgBox("File non valido")
             Return D_Cur
@@ -211,11 +210,11 @@ Module Dati
         'creiamo un serialzer binario
         ' apriamo il file binario
         Dim bf As New BinaryFormatter
-        Dim fileStream As New MemoryStream
+        Dim dataStream As New MemoryStream
 
-        bf.Serialize(fileStream, Temp)
+        bf.Serialize(dataStream, Temp)
 
-        My.Computer.FileSystem.WriteAllBytes(s_file, fileStream.ToArray(), False)
+        My.Computer.FileSystem.WriteAllBytes(s_file, dataStream.ToArray(), False)
 
     End Sub
 

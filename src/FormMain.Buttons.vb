@@ -10,16 +10,13 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ButtonSaveJoystick_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSaveJoystick.Click
-        Dim Status As DialogResult
-
-        SaveFileDialog.InitialDirectory = Application.StartupPath & "\Default"
+        SaveFileDialog.InitialDirectory = Base_Dir
         SaveFileDialog.Title = "Save joystick settings to File"
         SaveFileDialog.Filter = "Joystick Settings File (*.joy)|*.joy"
         SaveFileDialog.FileName = ComboBoxJoystick.Text
 
-        Status = SaveFileDialog.ShowDialog()
-        If Status = Windows.Forms.DialogResult.OK Then
-            If Trim(SaveFileDialog.FileName <> "") Then
+        If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If SaveFileDialog.FileName <> "" Then
                 ' The whole D_Cur record is written, the same call the hydraulic save uses, so the
                 ' .joy extension does not limit which settings go into the file.
                 Write_Data_File(SaveFileDialog.FileName, D_Cur)
@@ -32,16 +29,13 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ButtonSaveHydraulic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSaveHydraulic.Click
-        Dim Status As DialogResult
-
-        SaveFileDialog.InitialDirectory = Application.StartupPath & "\Default"
+        SaveFileDialog.InitialDirectory = Base_Dir
         SaveFileDialog.Title = "Save hydraulic settings to File"
         SaveFileDialog.Filter = "Hydraulic Settings File (*.hyd)|*.hyd"
         SaveFileDialog.FileName = ComboBoxHydraulic.Text
 
-        Status = SaveFileDialog.ShowDialog
-        If Status = Windows.Forms.DialogResult.OK Then
-            If Trim(SaveFileDialog.FileName <> "") Then
+        If SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If SaveFileDialog.FileName <> "" Then
                 ' As with the joystick save, all of D_Cur is written, not only the hydraulic
                 ' values.
                 Write_Data_File(SaveFileDialog.FileName, D_Cur)

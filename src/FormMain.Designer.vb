@@ -11,7 +11,7 @@ Partial Class FormMain
         Me.TabControlMain = New System.Windows.Forms.TabControl()
         Me.TabPageMain = New System.Windows.Forms.TabPage()
         Me.ButtonSaveFlashCustom = New System.Windows.Forms.Button()
-        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.GroupBoxDeadMan = New System.Windows.Forms.GroupBox()
         Me.ComboBoxDeadMan = New System.Windows.Forms.ComboBox()
         Me.ButtonOpenDirectory = New System.Windows.Forms.Button()
         Me.LabelConnected = New System.Windows.Forms.Label()
@@ -218,14 +218,14 @@ Partial Class FormMain
         Me.TextBoxAlarmCode = New System.Windows.Forms.TextBox()
         Me.LabelAlarmCode = New System.Windows.Forms.Label()
         Me.ListBoxAlarm = New System.Windows.Forms.ListBox()
-        Me.Label1 = New System.Windows.Forms.Label()
+        Me.LabelAlarmList = New System.Windows.Forms.Label()
         Me.ReadWriteThread = New System.ComponentModel.BackgroundWorker()
         Me.TimerUpdate = New System.Windows.Forms.Timer(Me.components)
         Me.SaveFileDialog = New System.Windows.Forms.SaveFileDialog()
         Me.OpenFileDialog = New System.Windows.Forms.OpenFileDialog()
         Me.TabControlMain.SuspendLayout()
         Me.TabPageMain.SuspendLayout()
-        Me.GroupBox1.SuspendLayout()
+        Me.GroupBoxDeadMan.SuspendLayout()
         Me.GroupBoxEngine.SuspendLayout()
         Me.GroupBoxHydraulic.SuspendLayout()
         Me.GroupBoxJoystick.SuspendLayout()
@@ -267,7 +267,7 @@ Partial Class FormMain
         'TabPageMain
         '
         Me.TabPageMain.Controls.Add(Me.ButtonSaveFlashCustom)
-        Me.TabPageMain.Controls.Add(Me.GroupBox1)
+        Me.TabPageMain.Controls.Add(Me.GroupBoxDeadMan)
         Me.TabPageMain.Controls.Add(Me.ButtonOpenDirectory)
         Me.TabPageMain.Controls.Add(Me.LabelConnected)
         Me.TabPageMain.Controls.Add(Me.ButtonLoadFlash)
@@ -301,17 +301,17 @@ Partial Class FormMain
         Me.ButtonSaveFlashCustom.Text = "Save to Flash (custom)"
         Me.ButtonSaveFlashCustom.UseVisualStyleBackColor = True
         '
-        'GroupBox1
+        'GroupBoxDeadMan
         '
-        Me.GroupBox1.Controls.Add(Me.ComboBoxDeadMan)
-        Me.GroupBox1.Location = New System.Drawing.Point(8, 201)
-        Me.GroupBox1.Margin = New System.Windows.Forms.Padding(4)
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Padding = New System.Windows.Forms.Padding(4)
-        Me.GroupBox1.Size = New System.Drawing.Size(588, 97)
-        Me.GroupBox1.TabIndex = 13
-        Me.GroupBox1.TabStop = False
-        Me.GroupBox1.Text = "Dead Man"
+        Me.GroupBoxDeadMan.Controls.Add(Me.ComboBoxDeadMan)
+        Me.GroupBoxDeadMan.Location = New System.Drawing.Point(8, 201)
+        Me.GroupBoxDeadMan.Margin = New System.Windows.Forms.Padding(4)
+        Me.GroupBoxDeadMan.Name = "GroupBoxDeadMan"
+        Me.GroupBoxDeadMan.Padding = New System.Windows.Forms.Padding(4)
+        Me.GroupBoxDeadMan.Size = New System.Drawing.Size(588, 97)
+        Me.GroupBoxDeadMan.TabIndex = 13
+        Me.GroupBoxDeadMan.TabStop = False
+        Me.GroupBoxDeadMan.Text = "Dead Man"
         '
         'ComboBoxDeadMan
         '
@@ -2564,7 +2564,7 @@ Partial Class FormMain
         Me.TabPageAlarms.Controls.Add(Me.TextBoxAlarmCode)
         Me.TabPageAlarms.Controls.Add(Me.LabelAlarmCode)
         Me.TabPageAlarms.Controls.Add(Me.ListBoxAlarm)
-        Me.TabPageAlarms.Controls.Add(Me.Label1)
+        Me.TabPageAlarms.Controls.Add(Me.LabelAlarmList)
         Me.TabPageAlarms.Location = New System.Drawing.Point(4, 25)
         Me.TabPageAlarms.Margin = New System.Windows.Forms.Padding(4)
         Me.TabPageAlarms.Name = "TabPageAlarms"
@@ -2607,16 +2607,16 @@ Partial Class FormMain
         Me.ListBoxAlarm.Size = New System.Drawing.Size(296, 354)
         Me.ListBoxAlarm.TabIndex = 12
         '
-        'Label1
+        'LabelAlarmList
         '
-        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.Location = New System.Drawing.Point(45, 86)
-        Me.Label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(187, 23)
-        Me.Label1.TabIndex = 11
-        Me.Label1.Text = "Alarm List"
-        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.LabelAlarmList.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelAlarmList.Location = New System.Drawing.Point(45, 86)
+        Me.LabelAlarmList.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.LabelAlarmList.Name = "LabelAlarmList"
+        Me.LabelAlarmList.Size = New System.Drawing.Size(187, 23)
+        Me.LabelAlarmList.TabIndex = 11
+        Me.LabelAlarmList.Text = "Alarm List"
+        Me.LabelAlarmList.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ReadWriteThread
         '
@@ -2646,7 +2646,7 @@ Partial Class FormMain
         Me.TabControlMain.ResumeLayout(False)
         Me.TabPageMain.ResumeLayout(False)
         Me.TabPageMain.PerformLayout()
-        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBoxDeadMan.ResumeLayout(False)
         Me.GroupBoxEngine.ResumeLayout(False)
         Me.GroupBoxHydraulic.ResumeLayout(False)
         Me.GroupBoxJoystick.ResumeLayout(False)

@@ -32,13 +32,12 @@ Partial Public Class FormMain
                 My.Application.Info.Version.Major, My.Application.Info.Version.Minor) & _
                 " - " & Base_Dir
 
-        ' Both paths point to the same Default folder. If either model list is missing, the whole
-        ' block is skipped: no profiles are listed, no defaults are shown and def_data.dat is not
-        ' created.
+        ' If either model list is missing, the whole block is skipped: no profiles are listed, no
+        ' defaults are shown and def_data.dat is not created.
         If (File.Exists(Base_Dir + "\JoystickT_Model.txt") And _
-            File.Exists(Application.StartupPath + "\Default\Engine_Model.txt")) Then
-            Load_Combo_Box(Me.ComboBoxJoystickTipo, Application.StartupPath + "\Default\JoystickT_Model.txt")
-            Load_Combo_Box(Me.ComboBoxEngine, Application.StartupPath + "\Default\Engine_Model.txt")
+            File.Exists(Base_Dir + "\Engine_Model.txt")) Then
+            Load_Combo_Box(Me.ComboBoxJoystickTipo, Base_Dir + "\JoystickT_Model.txt")
+            Load_Combo_Box(Me.ComboBoxEngine, Base_Dir + "\Engine_Model.txt")
 
             Load_File_Joystick()
             Load_File_Hydraulic()
@@ -53,9 +52,9 @@ Partial Public Class FormMain
             D_Cur.V_2A = New Single(N_VAL_CURRENTS) {}
             D_Cur.V_2B = New Single(N_VAL_CURRENTS) {}
 
-            If (File.Exists(Application.StartupPath + "\Default\def_data.dat")) Then
+            If (File.Exists(Base_Dir + "\def_data.dat")) Then
 
-                D_Cur = Read_Data_File(Application.StartupPath + "\Default\def_data.dat")
+                D_Cur = Read_Data_File(Base_Dir + "\def_data.dat")
 
                 ' True makes the two updates read the .joy and .hyd files named in the saved data,
                 ' not the curves stored in def_data.dat.
@@ -72,7 +71,7 @@ Partial Public Class FormMain
                 Update_Opzioni(False)
 
                 ' Saving the generated defaults means the next start takes the file branch above.
-                Write_Data_File(Application.StartupPath + "\Default\def_data.dat", D_Cur)
+                Write_Data_File(Base_Dir + "\def_data.dat", D_Cur)
 
             End If
         End If
@@ -110,31 +109,19 @@ Partial Public Class FormMain
     Private Sub Load_File_Joystick()
 
         ComboBoxJoystick.Items.Clear()
-        Dim sfile As String
-        Dim fname As String
         ' n_joystick is an index into this list, so adding or removing .joy files changes which
         ' profile a saved index selects.
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(Base_Dir, FileIO.SearchOption.SearchTopLevelOnly, "*.joy")
-            sfile = foundFile
-            fname = Get_File_Name(sfile)
-
-            ComboBoxJoystick.Items.Add(Trim(fname))
-
+            ComboBoxJoystick.Items.Add(Trim(Get_File_Name(foundFile)))
         Next
 
     End Sub
 
     Private Sub Load_File_Hydraulic()
 
-        Dim sfile As String
-        Dim fname As String
         Me.ComboBoxHydraulic.Items.Clear()
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(Base_Dir, FileIO.SearchOption.SearchTopLevelOnly, "*.hyd")
-            sfile = foundFile
-            fname = Get_File_Name(sfile)
-
-            Me.ComboBoxHydraulic.Items.Add(Trim(fname))
-
+            Me.ComboBoxHydraulic.Items.Add(Trim(Get_File_Name(foundFile)))
         Next
 
     End Sub

@@ -487,13 +487,12 @@ Partial Public Class FormMain
         D_Cur.tipo_joystick_nome = ComboBoxJoystickTipo.Text
 
 
-        SaveFileDialog.InitialDirectory = Application.StartupPath & "\Default"
+        SaveFileDialog.InitialDirectory = Base_Dir
         SaveFileDialog.Title = "Save settings to File"
         SaveFileDialog.Filter = "Settings File (*.dat)|*.dat"
         SaveFileDialog.FileName = nome_file
-        Dim button As DialogResult = SaveFileDialog.ShowDialog
-        If button = DialogResult.OK Then
-            If Trim(SaveFileDialog.FileName <> "") = True Then
+        If SaveFileDialog.ShowDialog = DialogResult.OK Then
+            If SaveFileDialog.FileName <> "" Then
                 Write_Data_File(SaveFileDialog.FileName, D_Cur)
             End If
         End If
@@ -562,13 +561,12 @@ Partial Public Class FormMain
         '*** Impostazione Opzioni per la gestione della scheda
         '*****************************************************************
 
-        OpenFileDialog.InitialDirectory = Application.StartupPath & "\Default"
+        OpenFileDialog.InitialDirectory = Base_Dir
         OpenFileDialog.Title = "Save settings to File"
         OpenFileDialog.Filter = "Settings File (*.dat)|*.dat"
         OpenFileDialog.FileName = ""
-        Dim button As DialogResult = OpenFileDialog.ShowDialog
-        If button = Windows.Forms.DialogResult.OK Then
-            If Trim(OpenFileDialog.FileName <> "") = True Then
+        If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If OpenFileDialog.FileName <> "" Then
                 ' D_Cur is replaced as a whole by the file contents, then the controls are
                 ' refreshed from it.
                 D_Cur = Read_Data_File(OpenFileDialog.FileName)

@@ -44,10 +44,10 @@ Partial Public Class FormMain
     Friend WithEvents LabelVer As System.Windows.Forms.Label
     Friend WithEvents LabelVEVBoom As System.Windows.Forms.Label
     Friend WithEvents LabelEVBoom As System.Windows.Forms.Label
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxDeadMan As System.Windows.Forms.GroupBox
     Friend WithEvents ComboBoxDeadMan As System.Windows.Forms.ComboBox
     Friend WithEvents ListBoxAlarm As System.Windows.Forms.ListBox
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents LabelAlarmList As System.Windows.Forms.Label
     Friend WithEvents TextBoxAlarmCode As System.Windows.Forms.TextBox
     Friend WithEvents LabelAlarmCode As System.Windows.Forms.Label
     Friend WithEvents ButtonSaveFlashCustom As System.Windows.Forms.Button

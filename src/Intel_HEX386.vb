@@ -50,7 +50,7 @@ Module Intel_HEX386
         Dim temp_string As String
         Dim base_string As String
         Dim file_debug_out As System.IO.StreamWriter
-        Dim addr As Integer
+        Dim last_byte As Integer
         Dim k As Integer
         Dim record_type As String
         Dim temp_prog_block As prog_block
@@ -70,13 +70,13 @@ Module Intel_HEX386
                         record_type = Mid(temp_string, 8, 2)
                         Select Case record_type
                             Case "00"
-                                ' addr is the byte count minus one. For example, a count of 10 hex
-                                ' gives addr 15, and i runs from 10 to 40, reading 16 pairs; the
+                                ' last_byte is the byte count minus one. For example, a count of 10 hex
+                                ' gives last_byte 15, and i runs from 10 to 40, reading 16 pairs; the
                                 ' checksum pair after them is not read. A count of 0 reads nothing.
-                                addr = Convert.ToInt32(Mid(temp_string, 2, 2), 16) - 1
+                                last_byte = Convert.ToInt32(Mid(temp_string, 2, 2), 16) - 1
                                 base_line = Convert.ToInt32(Mid(temp_string, 4, 4), 16)
                                 k = 0
-                                For i = 10 To addr * 2 + 10 Step 2
+                                For i = 10 To last_byte * 2 + 10 Step 2
                                     ' For example, with block_size 512, address 1234 hex lands in the
                                     ' block at 1200 hex, offset 34 hex.
                                     active_buffer = ((base_address + base_line + k) \ block_size) * block_size

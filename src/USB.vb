@@ -253,7 +253,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
             Dim ReturnBoolean As Boolean = False
             Dim ErrorStatus As UInt32 = 0
             Dim LoopCounter As UInt32 = 0
-            Dim DeviceIDStringBuilder As String 'We'll convert the buffer filled in by the API call to this string
+            Dim DeviceIDString As String 'We'll convert the buffer filled in by the API call to this string
             Dim DeviceIDToFind As String = "Vid_04d8&Pid_003f"
 
             '################# STEP 1 ####################
@@ -324,7 +324,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                             '(SetupDiGetDeviceRegistryProperty() retrieves a list of hardware IDs).
                             'In this example, we'll convert the returned data (byte array) to a string, so that we can do string
                             'comparisons with the desired hardware ID (once converted to a string).
-                            DeviceIDStringBuilder = Marshal.PtrToStringUni(PropertyValueBuffer)
+                            DeviceIDString = Marshal.PtrToStringUni(PropertyValueBuffer)
                             ' PtrToStringUni stops at the first null, so only the first entry of
                             ' the hardware ID list is compared. The buffer can be freed here
                             ' because the string is a managed copy.
@@ -333,11 +333,11 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
                             ' Both sides are lowered, so the match ignores case. It is a substring
                             ' test, so any hardware ID containing the VID/PID part matches,
                             ' whatever follows it.
-                            DeviceIDStringBuilder = DeviceIDStringBuilder.ToLowerInvariant
+                            DeviceIDString = DeviceIDString.ToLowerInvariant
                             DeviceIDToFind = DeviceIDToFind.ToLowerInvariant
-                            ReturnBoolean = DeviceIDStringBuilder.Contains(DeviceIDToFind)
+                            ReturnBoolean = DeviceIDString.Contains(DeviceIDToFind)
                             'Do the string compare
-                            If ReturnBoolean Then 'If the return value is true, then IDString was found within DeviceIDStringBuilder
+                            If ReturnBoolean Then 'If the return value is true, then DeviceIDToFind was found within DeviceIDString
                                 Found = True 'This sample code only looks for a single instance of the specified device.
 
                                 'Now we can get some more detailed information.
