@@ -205,14 +205,14 @@ Module Dati
         End Try
     End Function
 
-    Public Sub Write_Data_File(ByVal s_file As String, ByVal Temp As Dati_salvati)
+    Public Sub Write_Data_File(ByVal s_file As String, ByVal data As Dati_salvati)
         'Salviamo i dati correnti nella struttura
         'creiamo un serialzer binario
         ' apriamo il file binario
         Dim bf As New BinaryFormatter
         Dim dataStream As New MemoryStream
 
-        bf.Serialize(dataStream, Temp)
+        bf.Serialize(dataStream, data)
 
         My.Computer.FileSystem.WriteAllBytes(s_file, dataStream.ToArray(), False)
 

@@ -9,8 +9,7 @@ Partial Public Class FormMain
     Private components As System.ComponentModel.IContainer
 
     ''' <summary>
-    ''' This is the only plain field here. It is Private and not WithEvents, so no other form can
-    ''' read it and it raises no events.
+    ''' The settings folder: Default beside the program.
     ''' </summary>
     Private Base_Dir As String
     Friend WithEvents CheckBoxTest_1B As System.Windows.Forms.CheckBox

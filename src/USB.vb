@@ -53,7 +53,7 @@ Module USB
 Public Function SetupDiDestroyDeviceInfoList(ByVal DeviceInfoSet As IntPtr) As Boolean
     End Function
     <DllImport("setupapi.dll", EntryPoint:="SetupDiEnumDeviceInfo", CharSet:=CharSet.Unicode, SetLastError:=True)> _
-    Public Function SetupDiEnumDeviceInfo(ByVal DeviceInfoSet As IntPtr, ByVal MemberIndex As UInt32, ByRef DeviceInterfaceData As SP_DEVINFO_DATA) As Boolean
+    Public Function SetupDiEnumDeviceInfo(ByVal DeviceInfoSet As IntPtr, ByVal MemberIndex As UInt32, ByRef DeviceInfoData As SP_DEVINFO_DATA) As Boolean
     End Function
     <DllImport("setupapi.dll", EntryPoint:="SetupDiGetDeviceRegistryProperty", CharSet:=CharSet.Unicode, SetLastError:=True)> _
     Public Function SetupDiGetDeviceRegistryProperty(ByVal DeviceInfoSet As IntPtr, ByRef DeviceInfoData As SP_DEVINFO_DATA, ByVal dwProperty As UInt32, ByRef PropertyRegDataType As UInt32, ByVal PropertyBuffer As IntPtr, ByVal PropertyBufferSize As UInt32, ByRef RequiredSize As UInt32) As Boolean
@@ -83,7 +83,7 @@ Public Function RegisterDeviceNotification(ByVal hRecipient As IntPtr, ByVal Not
     ''' Takes a raw pointer; ReadFileManagedBuffer wraps it with a managed byte array.
     ''' </summary>
     <DllImport("kernel32.dll", EntryPoint:="ReadFile", CharSet:=CharSet.Unicode, SetLastError:=True)> _
-    Public Function ReadFile(ByVal hFile As SafeFileHandle, ByVal lpBuffer As IntPtr, ByVal nNumberOfBytesToWrite As UInt32, ByRef lpNumberOfBytesRead As UInt32, ByVal lpOverlapped As IntPtr) As Boolean
+    Public Function ReadFile(ByVal hFile As SafeFileHandle, ByVal lpBuffer As IntPtr, ByVal nNumberOfBytesToRead As UInt32, ByRef lpNumberOfBytesRead As UInt32, ByVal lpOverlapped As IntPtr) As Boolean
     End Function
 
     'For hid.dll
@@ -137,7 +137,6 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
     Public Const ERROR_SUCCESS As UInt32 = 0UI
     Public Const ERROR_NO_MORE_ITEMS As UInt32 = 259UI
     Public Const SPDRP_HARDWAREID As UInt32 = 1UI
-    Private DeviceIDToFind As String
     ''' <summary>
     ''' Must be assigned before Init_USB.
     ''' </summary>
@@ -150,7 +149,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
     ''' in. It then starts the worker in every case. InterfaceClassGuid must be set before the call,
     ''' since both the filter and the search use it.
     ''' </summary>
-    Public Sub Init_USB(ByVal FormName As Form, ByVal ReadWriteThread As BackgroundWorker)
+    Public Sub Init_USB(ByVal RecipientForm As Form, ByVal ReadWriteThread As BackgroundWorker)
         ' Routine di inizializzazione per USB
 
         Dim DeviceNotificationFilter As New DEV_BROADCAST_DEVICEINTERFACE
@@ -170,7 +169,7 @@ Public Function HidD_GetProductString(<[In]()> ByVal HidDeviceObject As SafeFile
         'Copy the DeviceNotificationFilter structure to the unmanaged memory pointed to by NotificationFilterHandle
         Marshal.StructureToPtr(DeviceNotificationFilter, NotificationFilterHandle, False)
         ' La prima volta cerco se c'e'
-        RegisterDeviceNotification(FormName.Handle, NotificationFilterHandle, DEVICE_NOTIFY_WINDOW_HANDLE)
+        RegisterDeviceNotification(RecipientForm.Handle, NotificationFilterHandle, DEVICE_NOTIFY_WINDOW_HANDLE)
         ' The filter is only read during RegisterDeviceNotification, so it is released right away.
         Marshal.FreeHGlobal(NotificationFilterHandle)
 
