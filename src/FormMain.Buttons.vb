@@ -175,11 +175,11 @@ Partial Public Class FormMain
 
     ''' <summary>
     ''' Copies all combo selections into D_Cur. Like the single-control handlers, it is skipped in
-    ''' phase 5.
+    ''' phase 5. A profile list with nothing chosen stores index 0, as the defaults do.
     ''' </summary>
     Private Sub AggiornaCombi()
         If TX_RX_Data_Phase <> TX_RX_SETTINGS Then
-            D_Cur.n_joystick = ComboBoxJoystick.SelectedIndex
+            D_Cur.n_joystick = Math.Max(ComboBoxJoystick.SelectedIndex, 0)
             D_Cur.n_joystick_nome = ComboBoxJoystick.Text
             Update_Joystick(D_Cur, True)
             ' Assigned after Update_Joystick, so the type combo overrides any tipo_joystick value
@@ -191,7 +191,7 @@ Partial Public Class FormMain
             Else
                 D_Cur.EV_Boom = 0
             End If
-            D_Cur.n_hydraulic = ComboBoxHydraulic.SelectedIndex
+            D_Cur.n_hydraulic = Math.Max(ComboBoxHydraulic.SelectedIndex, 0)
             D_Cur.n_hydraulic_nome = ComboBoxHydraulic.Text
             Update_Hydraulic(D_Cur, True)
             ' Assigned after Update_Hydraulic, so the engine combo overrides any n_engine value

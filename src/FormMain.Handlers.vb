@@ -254,6 +254,8 @@ Partial Public Class FormMain
 
         ' Pasted text skips the KeyPress filter, so Valore may hold any characters here.
         Dim Valore As String = sender.text
+        ' An emptied field is stored as 0, as Val reads it.
+        If Valore = "" Then Valore = "0"
 
 
         If InStr(Valore, ".") > 0 Then

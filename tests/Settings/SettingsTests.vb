@@ -98,6 +98,7 @@ Public Class SettingsTests
                          f.TextBoxIncRPM.Text = "350.7"
                          f.TextBoxDecRampaLento.Text = "1"
                          f.TextBoxDecRampaRapido.Text = ""
+                         f.TextBox_T_3.Text = ""
                          f.TextBoxTollJoysticks.Text = "150,5"
                          f.TextBoxModel.Text = New String("M"c, 25)
                      End Sub)
@@ -109,6 +110,7 @@ Public Class SettingsTests
             Assert.Equal(350US, D_Cur.inc_acc_RPM)
             Assert.Equal(2US, D_Cur.dec_rampa_lento)
             Assert.Equal(2US, D_Cur.dec_rampa_rapido)
+            Assert.Equal(0.0F, D_Cur.J_T(3))
             Assert.Equal(150.5F, D_Cur.Delta_err_Joystick)
             Assert.Equal(New String("M"c, 20), D_Cur.model)
         End Using
